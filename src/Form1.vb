@@ -149,7 +149,7 @@ Partial Public Class Form1
                             End If
                         Next
                     Else
-                        If linkHref.Contains("java") Or linkHref.Contains("#") Or linkHref.Contains("") Then
+                        If linkHref.Contains("java") Or linkHref.Contains("#") Or linkHref = "" Then
                         Else
                             ListBox漫游网址.Items.Add(linkHref)
                             ListBox漫游网址.SelectedIndex = 0
@@ -239,8 +239,6 @@ Partial Public Class Form1
             If 是否暂停 = 1 Then
                 继续漫游()
                 Exit Sub
-            Else
-                暂停漫游()
             End If
             If ListBox漫游网址.Items.Count = 0 Then '判断在文本框内是否有网址
                 MsgBox("你没有要漫游的网址")
@@ -254,6 +252,7 @@ Partial Public Class Form1
                 MsgBox("你输入的漫游间隔时间太短了.")
                 Exit Sub
             End If
+            暂停漫游()
             Timer1.Interval = CInt(TB漫游时间.Text) * 1000
             总漫游倒时 = TB漫游时间.Text
             漫游倒时 = 总漫游倒时

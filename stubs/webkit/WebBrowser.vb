@@ -1,8 +1,8 @@
 'Stand-in for the browser engine that Mono's WebBrowser control loads when
 'MONO_BROWSER_ENGINE=webkit (assembly mono-webkit, type Mono.WebKit.WebBrowser). It renders
 'nothing: Navigation.Go fetches the page over HTTP (http_proxy is honoured), offers its links as
-'A elements whose href is the absolute address, and raises the load events on the thread that made
-'the engine. Every other member stays empty.
+'A elements whose href is the absolute address, and raises the load events on the thread of the
+'WebBrowser control that loaded the engine. Every other member stays empty.
 'Visual Basic can't declare an event whose delegate returns a value (IWebBrowser.CreateNewWindow),
 'so the engine and its DOM objects are transparent proxies that answer calls by member name.
 Imports System.Collections.Generic
@@ -15,6 +15,7 @@ Imports System.Runtime.Remoting.Proxies
 Imports System.Runtime.Remoting.Services
 Imports System.Text.RegularExpressions
 Imports System.Threading
+Imports System.Windows.Forms
 Namespace Mono.WebKit
     <引擎特性()> _
     Public Class WebBrowser
@@ -62,15 +63,15 @@ Namespace Mono.WebKit
     '引擎：IWebBrowser 与 INavigation
     Public Class 引擎
         Inherits 接口对象
-        Private 上下文 As SynchronizationContext
+        Private 控件 As Control
         Private 文档 As Object
         Private ReadOnly 事件 As New Dictionary(Of String, [Delegate])
         Public Sub New()
             应答("Load") = Function(a)
-                             上下文 = If(SynchronizationContext.Current, New SynchronizationContext())
+                             控件 = Control.FromHandle(CType(a(0), IntPtr))
                              Return True
                          End Function
-            应答("get_Initialized") = Function(a) 上下文 IsNot Nothing
+            应答("get_Initialized") = Function(a) 控件 IsNot Nothing
             应答("get_Navigation") = Function(a) GetTransparentProxy()
             应答("get_Document") = Function(a) 文档
             For Each 名称 As String In {"LoadStarted", "LoadCommited", "LoadFinished"}
@@ -92,7 +93,7 @@ Namespace Mono.WebKit
         Private Sub 发出(ByVal 名称 As String, ByVal e As Object)
             If 事件(名称) IsNot Nothing Then 事件(名称).DynamicInvoke(GetTransparentProxy(), e)
         End Sub
-        '取网页，在建立引擎的线程上依次发出加载事件；取不到的网页也会完成，只是没有链接
+        '取网页，在控件的线程上依次发出加载事件；取不到的网页也会完成，只是没有链接
         Private Sub 加载(ByVal url As String)
             Dim html As String = ""
             Try
@@ -102,12 +103,12 @@ Namespace Mono.WebKit
             Catch ex As System.Exception
             End Try
             Dim 新文档 As Object = 建文档(url, html)
-            上下文.Post(Sub(s)
+            控件.BeginInvoke(New MethodInvoker(Sub()
                           发出("LoadStarted", New LoadStartedEventArgs(url, ""))
                           文档 = 新文档
                           发出("LoadCommited", New LoadCommitedEventArgs(url))
                           发出("LoadFinished", New LoadFinishedEventArgs(url))
-                      End Sub, Nothing)
+                      End Sub))
         End Sub
         '文档：Url 与 GetElementsByTagName("A")
         Private Shared Function 建文档(ByVal url As String, ByVal html As String) As Object
