@@ -44,7 +44,7 @@ Partial Public Class Form1
         tkp.Count = 1
         tkp.Luid = 0
         tkp.Attr = SE_PRIVILEGE_ENABLED
-        rc = LookupPrivilegeValue(Nothing, SE_SHUTDOWN_NAME, tkp.Luid)
+        rc = LookupPrivilegeValue("", SE_SHUTDOWN_NAME, tkp.Luid)
         rc = AdjustTokenPrivileges(hptok, False, tkp, 0, IntPtr.Zero, IntPtr.Zero)
         rc = ExitWindowsEx(flg, 0)
     End Sub
