@@ -103,12 +103,16 @@ Namespace Mono.WebKit
             Catch ex As System.Exception
             End Try
             Dim 新文档 As Object = 建文档(url, html)
-            控件.BeginInvoke(New MethodInvoker(Sub()
-                          发出("LoadStarted", New LoadStartedEventArgs(url, ""))
-                          文档 = 新文档
-                          发出("LoadCommited", New LoadCommitedEventArgs(url))
-                          发出("LoadFinished", New LoadFinishedEventArgs(url))
-                      End Sub))
+            Try
+                控件.BeginInvoke(New MethodInvoker(Sub()
+                                                       发出("LoadStarted", New LoadStartedEventArgs(url, ""))
+                                                       文档 = 新文档
+                                                       发出("LoadCommited", New LoadCommitedEventArgs(url))
+                                                       发出("LoadFinished", New LoadFinishedEventArgs(url))
+                                                   End Sub))
+            Catch ex As InvalidOperationException
+                '控件已经关闭
+            End Try
         End Sub
         '文档：Url 与 GetElementsByTagName("A")
         Private Shared Function 建文档(ByVal url As String, ByVal html As String) As Object
