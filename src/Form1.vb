@@ -78,10 +78,8 @@ Partial Public Class Form1
     Public Sub 读取漫游网站()
         Try
             Dim dt As DataTable = dbhelper.读取数据库("select 网站名称 from 漫游网站 order by id desc")
-            If dt.Rows.Count > 0 Then
-                CB博客地址.ValueMember = "网站名称"
-                CB博客地址.DataSource = dt
-            End If
+            CB博客地址.ValueMember = "网站名称"
+            CB博客地址.DataSource = dt
         Catch ex As Exception
         End Try
     End Sub
@@ -195,13 +193,14 @@ Partial Public Class Form1
             Dim sr As StreamReader
             sr = New StreamReader(txt, True)
             Dim line As String
-            Do
+            Do Until sr.EndOfStream
                 line = sr.ReadLine
                 ListBox漫游网址.Items.Add(line)
                 num = num + 1
-            Loop Until sr.EndOfStream
+            Loop
             sr.Close()
         Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
     End Sub
     Sub write(ByVal txt As String)
@@ -263,6 +262,7 @@ Partial Public Class Form1
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
+            If 漫游dt IsNot Nothing AndAlso 漫游dt.IsAlive Then Exit Sub '上一次漫游还没完成(如暂停10秒)
             漫游dt = New Threading.Thread(AddressOf 开始漫游)
             漫游dt.Start()
         Catch ex As Exception

@@ -12,14 +12,12 @@ Public Class 自动寻址
         Button1.Text = "确定添加"
         修改id = 0
         Dim dta As DataTable = dbhelper.读取数据库("select id,包含名称 from 包含 order by id desc")
-        If dta.Rows.Count > 0 Then
-            '绑定数据的字段
-            包含名称.DataPropertyName = "包含名称"
-            ' The hidden id column must stay bound, because the edit and delete handlers read the
-            ' row id from it.
-            id.DataPropertyName = "id"
-            DGV现在网站.DataSource = dta
-        End If
+        '绑定数据的字段
+        包含名称.DataPropertyName = "包含名称"
+        ' The hidden id column must stay bound, because the edit and delete handlers read the
+        ' row id from it.
+        id.DataPropertyName = "id"
+        DGV现在网站.DataSource = dta
     End Sub
 
     Sub 添加数据()
@@ -56,7 +54,10 @@ Public Class 自动寻址
             TB网站名称.Focus()
             Exit Sub
         End If
-
+        If dbhelper.读取数据库("select id from 包含 where 包含名称=@p0 and id<>@p1", TB网站名称.Text, 修改id).Rows.Count > 0 Then
+            MsgBox("你输入的包含名称已存在.")
+            Exit Sub
+        End If
 
         If dbhelper.执行数据库("update 包含 set  包含名称='" & TB网站名称.Text.Replace("'", "''") & "' where id=" & 修改id) Then
             TB网站名称.Text = ""
@@ -94,9 +95,9 @@ Public Class 自动寻址
     End Sub
 
     Private Sub TB网站名称_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TB网站名称.KeyDown
-        ' Enter always calls 添加数据, whatever 修改id holds.
+        ' Enter does what Button1 does.
         If e.KeyCode = Keys.Enter Then
-            添加数据()
+            Button1_Click(Nothing, Nothing)
         End If
     End Sub
 
@@ -106,10 +107,12 @@ Public Class 自动寻址
             If 删除对话结果 = MsgBoxResult.Yes Then
                 If dbhelper.执行数据库("delete from 包含 where id=" & DGV现在网站.CurrentRow.Cells("id").Value.ToString) Then
                     读取数据()
+                Else
+                    MsgBox("删除出错.")
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 

@@ -12,8 +12,8 @@ Public Class 添加网站
     ''' </summary>
     Private 过虑所属id As Integer = 0
     ''' <summary>
-    ''' Stored as cidname on every new keyword row. Only a grid cell click sets it, so the
-    ''' context-menu edit path leaves the previous value in place.
+    ''' Stored as cidname on every new keyword row. A grid cell click or the context-menu edit
+    ''' sets it.
     ''' </summary>
     Private 过虑所属网站 As String = ""
 
@@ -23,14 +23,10 @@ Public Class 添加网站
         Button1.Text = "确定添加"
         修改id = 0
         Dim dt As DataTable = dbhelper.读取数据库("select id,网站名称,网站地址 from 漫游网站 order by id desc")
-        ' When the query returns no rows, the grid is not rebound and keeps whatever it showed
-        ' before.
-        If dt.Rows.Count > 0 Then
-            网站名称.DataPropertyName = "网站名称"
-            网站地址.DataPropertyName = "网站地址"
-            id.DataPropertyName = "id"
-            DGV现在网站.DataSource = dt
-        End If
+        网站名称.DataPropertyName = "网站名称"
+        网站地址.DataPropertyName = "网站地址"
+        id.DataPropertyName = "id"
+        DGV现在网站.DataSource = dt
     End Sub
     Public Sub 读取过虑数据(cid As Integer)
         ' Because cid is an Integer, it is concatenated as a bare number, so no quoting is needed.
@@ -90,6 +86,10 @@ Public Class 添加网站
             TB网站地址.Focus()
             Return
         End If
+        If dbhelper.读取数据库("select id from 漫游网站 where 网站名称=@p0 and 网站地址=@p1 and id<>@p2", TB网站名称.Text, TB网站地址.Text, 修改id).Rows.Count > 0 Then
+            MsgBox("你输入的网站已存在.")
+            Return
+        End If
         If dbhelper.执行数据库("update 漫游网站 set  网站名称='" & Replace(TB网站名称.Text, "'", "''") & "',网站地址='" & Replace(TB网站地址.Text, "'", "''") & "' where id=" & 修改id) Then
             TB网站名称.Text = ""
             TB网站地址.Text = "http://"
@@ -124,15 +124,15 @@ Public Class 添加网站
     End Sub
 
     Private Sub TB网站地址_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TB网站地址.KeyDown
-        ' Enter always takes the add path, even while the form is in update mode.
+        ' Enter does what Button1 does.
         If e.KeyCode = Keys.Enter Then
-            添加数据()
+            Button1_Click(Nothing, Nothing)
         End If
     End Sub
 
     Private Sub TB网站名称_KeyDown(sender As System.Object, e As System.Windows.Forms.KeyEventArgs) Handles TB网站名称.KeyDown
         If e.KeyCode = Keys.Enter Then
-            添加数据()
+            Button1_Click(Nothing, Nothing)
         End If
     End Sub
 
@@ -141,14 +141,15 @@ Public Class 添加网站
             Dim result As MsgBoxResult
             result = MsgBox("是否删除选中网站?将不能恢复.", MsgBoxStyle.YesNo, "删除网站?")
             If result = MsgBoxResult.Yes Then
-                ' The row is identified by the hidden id column. Any exception, such as having no
-                ' current row, is swallowed silently.
+                ' The row is identified by the hidden id column.
                 If dbhelper.执行数据库("delete from 漫游网站 where id=" & DGV现在网站.CurrentRow.Cells("id").Value.ToString) Then
                     读取数据()
+                Else
+                    MsgBox("删除出错.")
                 End If
             End If
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
     End Sub
 
@@ -158,8 +159,10 @@ Public Class 添加网站
             TB网站地址.Text = DGV现在网站.CurrentRow.Cells("网站地址").Value
             TB网站名称.Text = DGV现在网站.CurrentRow.Cells("网站名称").Value
             Button1.Text = "确定修改"
+            过虑所属网站 = DGV现在网站.CurrentRow.Cells("网站名称").Value
             过虑所属id = 修改id
             读取过虑数据(过虑所属id)
+            读取包含数据(过虑所属id)
         Catch ex As Exception
 
         End Try
@@ -200,9 +203,10 @@ Public Class 添加网站
                     System.Threading.Thread.Sleep(1000)
                     读取过虑数据(过虑所属id)
                 End If
-                ' The text box and edit id are reset whether or not the update succeeded.
+                ' The text box, edit id and caption are reset whether or not the update succeeded.
                 TB过虑名称.Text = ""
                 过虑修改id = 0
+                BT过虑确定.Text = "确定添加"
             Else
                 MsgBox("请输入过虑名称.")
             End If
@@ -234,6 +238,7 @@ Public Class 添加网站
     End Sub
 
     Private Sub ToolStripMenuItem3_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem3.Click
+        If DataGridView1过虑.CurrentRow Is Nothing Then Return
         If MsgBox("是否删除该过虑名称,将不能恢复?", MsgBoxStyle.YesNo, "删除过虑名称") = MsgBoxResult.Yes Then
             If dbhelper.执行数据库("delete from 过虑 where id=" & DataGridView1过虑.CurrentRow.Cells("dgv过虑id").Value) Then
                 System.Threading.Thread.Sleep(1000)
@@ -265,6 +270,7 @@ Public Class 添加网站
                 End If
                 TB包含.Text = ""
                 包含修改id = 0
+                BT包含.Text = "确定添加"
             Else
                 MsgBox("请输入过虑名称.")
             End If
@@ -302,6 +308,7 @@ Public Class 添加网站
     End Sub
 
     Private Sub ToolStripMenuItem5_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripMenuItem5.Click
+        If DataGridView1包含.CurrentRow Is Nothing Then Return
         If MsgBox("是否删除该包含名称,将不能恢复?", MsgBoxStyle.YesNo, "删除包含名称") = MsgBoxResult.Yes Then
             If dbhelper.执行数据库("delete from 包含 where id=" & DataGridView1包含.CurrentRow.Cells("dgv包含id").Value) Then
                 System.Threading.Thread.Sleep(1000)

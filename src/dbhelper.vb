@@ -14,10 +14,14 @@ Module dbhelper
         End If
         Return conn
     End Function
-    Public Function 读取数据库(ByVal sql As String) As DataTable
+    '参数按次序为 @p0、@p1……
+    Public Function 读取数据库(ByVal sql As String, ByVal ParamArray 参数() As Object) As DataTable
         Dim dt As New DataTable
         Using conn As SqliteConnection = 打开数据库()
             Using da As New SqliteDataAdapter(sql, conn)
+                For i As Integer = 0 To 参数.Length - 1
+                    da.SelectCommand.Parameters.AddWithValue("@p" & i, 参数(i))
+                Next
                 da.Fill(dt)
             End Using
         End Using

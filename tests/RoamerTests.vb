@@ -4,13 +4,15 @@ Imports System.Reflection
 Imports System.Text
 Imports System.Threading
 
-'One test a job, through the program's own forms. Paths that show a MsgBox are checked by hand.
+'One test a job, through the program's own forms. 答是 answers the MsgBoxes that a test meets.
 Public Class RoamerTests
     Implements IDisposable
     Private ReadOnly 目录 As String = Path.Combine(Path.GetTempPath(), "roamer-tests-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly 页面 As New Dictionary(Of String, Byte())
     Private 监听 As TcpListener
     Private ReadOnly 请求 As New List(Of String)
+    Private ReadOnly 提示 As New List(Of String)
+    Private ReadOnly 答题 As New Windows.Forms.Timer With {.Interval = 100}
     Private Const 更新页 As String = "http://www.roamer-updates.example/My Software/万能漫游器2011版/index.html"
 
     Public Sub New()
@@ -21,6 +23,18 @@ Public Class RoamerTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If 监听 IsNot Nothing Then 监听.Stop()
+        答题.Dispose()
+    End Sub
+
+    '每 0.1 秒以“是”回答弹出的 MsgBox，并记下其内容
+    Private Sub 答是()
+        AddHandler 答题.Tick, Sub()
+                                For Each 框 As Form In Application.OpenForms.Cast(Of Form).Where(Function(w) w.GetType().Name = "MessageBoxForm").ToArray()
+                                    提示.Add(框.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(框))
+                                    框.DialogResult = DialogResult.Yes
+                                Next
+                            End Sub
+        答题.Start()
     End Sub
 
     '本机上的代理：按完整网址回答 页面 里的内容
@@ -101,10 +115,14 @@ Public Class RoamerTests
     End Function
 
     '选中网站一，加入两个词，再把新的一个改掉：词只属于网站一
-    Private Shared Sub 关键词增改(ByVal 表 As String, ByVal 文本框 As Func(Of 添加网站, TextBox), ByVal 按钮 As Func(Of 添加网站, Button), ByVal 网格 As Func(Of 添加网站, DataGridView), ByVal 修改 As Func(Of 添加网站, ToolStripMenuItem))
+    '网格还空时的删除什么也不做
+    Private Sub 关键词增改(ByVal 表 As String, ByVal 文本框 As Func(Of 添加网站, TextBox), ByVal 按钮 As Func(Of 添加网站, Button), ByVal 网格 As Func(Of 添加网站, DataGridView), ByVal 修改 As Func(Of 添加网站, ToolStripMenuItem), ByVal 删除 As String)
         添加站点("站一", "http://www.a.com/").Close()
         添加站点("站二", "http://www.b.com/").Close()
         Dim f As 添加网站 = 选中网站(1)
+        答是()
+        调用(f, 删除, EventArgs.Empty)
+        Assert.Empty(提示)
         For Each 词 As String In {"ads", "spam"}
             文本框(f).Text = 词
             按钮(f).PerformClick()
@@ -128,16 +146,43 @@ Public Class RoamerTests
         Dim dt As DataTable = dbhelper.读取数据库("select 网站名称,网站地址 from 漫游网站")
         Assert.Equal({"站一 http://www.a.org/"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)))
         Assert.Equal("确定添加", f.Button1.Text)
+        f = 选中网站(0)
+        f.TB网站名称.Text = "站二"
+        调用(f, "TB网站地址_KeyDown", New KeyEventArgs(Keys.Enter))
+        dt = dbhelper.读取数据库("select 网站名称,网站地址 from 漫游网站")
+        Assert.Equal({"站二 http://www.a.org/"}, dt.Rows.Cast(Of DataRow).Select(Function(r) r(0) & " " & r(1)))
     End Sub
 
     <Fact>
     Public Sub 过虑词按所选网站加入和修改()
-        关键词增改("过虑", Function(f) f.TB过虑名称, Function(f) f.BT过虑确定, Function(f) f.DataGridView1过虑, Function(f) f.ToolStripMenuItem1)
+        关键词增改("过虑", Function(f) f.TB过虑名称, Function(f) f.BT过虑确定, Function(f) f.DataGridView1过虑, Function(f) f.ToolStripMenuItem1, "ToolStripMenuItem3_Click")
     End Sub
 
     <Fact>
     Public Sub 包含词按所选网站加入和修改()
-        关键词增改("包含", Function(f) f.TB包含, Function(f) f.BT包含, Function(f) f.DataGridView1包含, Function(f) f.ToolStripMenuItem4)
+        关键词增改("包含", Function(f) f.TB包含, Function(f) f.BT包含, Function(f) f.DataGridView1包含, Function(f) f.ToolStripMenuItem4, "ToolStripMenuItem5_Click")
+    End Sub
+
+    '旧的过虑、自动寻址窗：点选一个词，改名后按回车即修改；删掉最后一个后网格变空
+    <Fact>
+    Public Sub 旧过虑和包含窗回车修改且删光后网格清空()
+        答是()
+        For Each 表 As String In {"过虑", "包含"}
+            Dim f As Form = If(表 = "过虑", New 过虑, New 自动寻址)
+            f.Show()
+            Dim 文本框 As TextBox = f.Controls.Find("TB网站名称", True)(0)
+            Dim 网格 As DataGridView = f.Controls.Find("DGV现在网站", True)(0)
+            文本框.Text = "ads"
+            CType(f.Controls.Find("Button1", True)(0), Button).PerformClick()
+            网格.CurrentCell = 网格.Rows(0).Cells(0)
+            调用(f, "DGV现在网站_CellClick", Nothing)
+            文本框.Text = "junk"
+            调用(f, "TB网站名称_KeyDown", New KeyEventArgs(Keys.Enter))
+            Assert.Equal({"junk"}, dbhelper.读取数据库("select * from " & 表).Rows.Cast(Of DataRow).Select(Function(r) r(1)))
+            网格.CurrentCell = 网格.Rows(0).Cells(0)
+            调用(f, "删除ToolStripMenuItem_Click", EventArgs.Empty)
+            Assert.Equal(0, 网格.Rows.Count)
+        Next
     End Sub
 
     <Fact>
@@ -147,6 +192,13 @@ Public Class RoamerTests
         Dim f As New Form1
         f.read(文件)
         Assert.Equal({"http://www.a.com/1", "http://www.b.com/2"}, 列表(f))
+        '空文件：不加空行，不报错，文件随即可再写
+        答是()
+        File.WriteAllText(文件, "")
+        f.read(文件)
+        Assert.Equal(2, 列表(f).Length)
+        Assert.Empty(提示)
+        File.Open(文件, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
     End Sub
 
     <Fact>
@@ -191,6 +243,10 @@ Public Class RoamerTests
     <Fact>
     Public Sub 漫游按时访问第一个网址并可暂停()
         Dim f As Form1 = 已确定网站的主窗()
+        答是()
+        f.BT开始漫游.PerformClick()
+        Assert.Equal({"你没有要漫游的网址"}, 提示)
+        Assert.False(f.Timer1.Enabled)
         f.ListBox漫游网址.Items.AddRange({"http://nodomain/1", "http://www.a.com/news/1.html", "http://www.b.com/x"})
         f.开始漫游()
         Assert.Equal({"http://www.a.com/news/1.html", "http://www.b.com/x"}, 列表(f))
@@ -204,6 +260,14 @@ Public Class RoamerTests
         f.BT开始漫游.PerformClick()
         Assert.Equal("继续漫游", f.BT开始漫游.Text)
         Assert.False(f.Timer1.Enabled)
+        '第 20 条后漫游线程停 10 秒，其间的计时不再开新线程
+        f.ListBox漫游网址.Items.AddRange({"http://www.a.com/2", "http://www.a.com/3"})
+        设字段(f, "成功漫游数", 19)
+        调用(f, "Timer1_Tick", EventArgs.Empty)
+        等待(Function() 列表(f).Length = 2)
+        调用(f, "Timer1_Tick", EventArgs.Empty)
+        Thread.Sleep(1000)
+        Assert.Equal({"http://www.a.com/2", "http://www.a.com/3"}, 列表(f))
     End Sub
 
     <Fact>
