@@ -70,17 +70,9 @@ Public Class 过虑
     End Sub
 
     Private Sub TB网站名称_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles TB网站名称.KeyDown
-        Try
-            If e.KeyCode = Keys.Enter Then
-                If 修改id = 0 Then
-                    添加数据()
-                Else
-                    修改数据()
-                End If
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message)
-        End Try
+        If e.KeyCode = Keys.Enter Then
+            Button1_Click(Nothing, Nothing)
+        End If
     End Sub
 
     Private Sub 删除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除ToolStripMenuItem.Click
