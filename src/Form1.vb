@@ -21,7 +21,7 @@ Partial Public Class Form1
     Private 漫游倒时 As Integer = 0 '漫游倒时时间  总时间
     Private 总漫游倒时 As Integer = 0 '总漫游倒时时间  总时间
     Private 是否暂停 As Integer = 0 '是否暂停
-    Public 漫游dt As Threading.Thread '漫游线程
+    Public 漫游线程 As Threading.Thread
     Private 确定关机 As String = ""  '按一次倒时按Esc取消关机，每一次开始都要变为空
     Private 原标题 As String = ""   '第一次倒时按Esc取消关机  要设置为空
     Private 确定网站 As String = "" '点击《确定网站》时设置，为空表示还未确定网站
@@ -189,14 +189,12 @@ Partial Public Class Form1
     End Sub
     Sub read(ByVal txt As String)
         Try
-            Dim num As Integer
             Dim sr As StreamReader
             sr = New StreamReader(txt, True)
             Dim line As String
             Do Until sr.EndOfStream
                 line = sr.ReadLine
                 ListBox漫游网址.Items.Add(line)
-                num = num + 1
             Loop
             sr.Close()
         Catch ex As Exception
@@ -262,9 +260,9 @@ Partial Public Class Form1
     End Sub
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Try
-            If 漫游dt IsNot Nothing AndAlso 漫游dt.IsAlive Then Exit Sub '上一次漫游还没完成(如暂停10秒)
-            漫游dt = New Threading.Thread(AddressOf 开始漫游)
-            漫游dt.Start()
+            If 漫游线程 IsNot Nothing AndAlso 漫游线程.IsAlive Then Exit Sub '上一次漫游还没完成(如暂停10秒)
+            漫游线程 = New Threading.Thread(AddressOf 开始漫游)
+            漫游线程.Start()
         Catch ex As Exception
         End Try
     End Sub
@@ -275,7 +273,7 @@ Partial Public Class Form1
             If url.Length < 3 Then '判断 漫游网址是否有效
                 ListBox漫游网址.Items.RemoveAt(0) '删除已漫游的网址
             Else
-                If url.Contains(".com") Or url.Contains(".net") Or url.Contains(".org.cn") Or url.Contains(".name") Or url.Contains(".biz") Or url.Contains(".tv") Or url.Contains(".cn") Or url.Contains(".la") Or url.Contains(".org") Or url.Contains(".gov") Or url.Contains(".cn") Or url.Contains(".info") Or url.Contains(".cc") Or url.Contains(".com.cn") Or url.Contains(".net.cn") Then
+                If url.Contains(".com") Or url.Contains(".net") Or url.Contains(".org.cn") Or url.Contains(".name") Or url.Contains(".biz") Or url.Contains(".tv") Or url.Contains(".cn") Or url.Contains(".la") Or url.Contains(".org") Or url.Contains(".gov") Or url.Contains(".info") Or url.Contains(".cc") Or url.Contains(".com.cn") Or url.Contains(".net.cn") Then
                     ToolStripStatusLabel正在漫游.Text = "正在漫游:" & url
                     WebBrowser1.Navigate(url) '带个链接到浏览器-加载网页
                     ToolStripStatusLabel成功漫游.Text = "成功漫游:" & 成功漫游数 & " 条"
@@ -325,17 +323,16 @@ Partial Public Class Form1
             If ListBox漫游网址.Items.Count = 0 Then
                 If CheckBox1关机.Checked = True Then
                     If 确定关机 = "" Then
-                        startTime = TimeOfDay
-                        entTime = TimeOfDay.AddSeconds(20)
+                        endTime = TimeOfDay.AddSeconds(20)
                         Me.WindowState = FormWindowState.Minimized '最小化
                         确定关机 = "是"
                         原标题 = Me.Text
                     End If
                     xianzaiTime = TimeOfDay
-                    If DateDiff("s", xianzaiTime, entTime) < 0 Then
+                    If DateDiff("s", xianzaiTime, endTime) < 0 Then
                         PowerOff()
                     End If
-                    Me.Text = DateDiff("s", xianzaiTime, entTime) & "秒后自动关机_Esc键取消关机"
+                    Me.Text = DateDiff("s", xianzaiTime, endTime) & "秒后自动关机_Esc键取消关机"
                 Else
                     继续漫游()
                 End If
@@ -344,7 +341,7 @@ Partial Public Class Form1
         End Try
 
     End Sub
-    Dim entTime, xianzaiTime, startTime '关机时 变量
+    Dim endTime, xianzaiTime '关机时 变量
 
     Private Sub Form1_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         Try
