@@ -138,9 +138,7 @@ Public Class 添加网站
 
     Private Sub 删除ToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles 删除ToolStripMenuItem.Click
         Try
-            Dim result As MsgBoxResult
-            result = MsgBox("是否删除选中网站?将不能恢复.", MsgBoxStyle.YesNo, "删除网站?")
-            If result = MsgBoxResult.Yes Then
+            If MsgBox("是否删除选中网站?将不能恢复.", MsgBoxStyle.YesNo, "删除网站?") = MsgBoxResult.Yes Then
                 ' The row is identified by the hidden id column.
                 If dbhelper.执行数据库("delete from 漫游网站 where id=" & DGV现在网站.CurrentRow.Cells("id").Value.ToString) Then
                     读取数据()

@@ -103,8 +103,7 @@ Public Class 自动寻址
 
     Private Sub 删除ToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles 删除ToolStripMenuItem.Click
         Try
-            Dim 删除对话结果 = MsgBox("是否删除选中包含名称?将不能恢复.", MsgBoxStyle.YesNo, "删除包含名称?")
-            If 删除对话结果 = MsgBoxResult.Yes Then
+            If MsgBox("是否删除选中包含名称?将不能恢复.", MsgBoxStyle.YesNo, "删除包含名称?") = MsgBoxResult.Yes Then
                 If dbhelper.执行数据库("delete from 包含 where id=" & DGV现在网站.CurrentRow.Cells("id").Value.ToString) Then
                     读取数据()
                 Else
